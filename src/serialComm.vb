@@ -90,6 +90,7 @@ Friend Class serialComm
 			Exit Sub
 		End If
 		
+		On Error GoTo openError
 		SerialPort1.BaudRate = baudChoice.SelectedItem
 		If parityChoice.SelectedIndex = 0 Then
 			SerialPort1.Parity = Parity.None
@@ -106,8 +107,6 @@ Friend Class serialComm
 		SerialPort1.PortName = portChoice.SelectedItem
 		SerialPort1.DataBits = dataBitChoice.SelectedItem
 		SerialPort1.ReadTimeout = timeOutBox.Text
-		' Only Open is covered by this handler; the settings conversions above are not.
-		On Error GoTo openError
 		SerialPort1.Open()
 		appendlnResponse(portChoice.SelectedItem & ": Open at " & baudChoice.SelectedItem)
 		SerialPort1.DtrEnable = True
@@ -145,7 +144,7 @@ openError:
 	
 	Public Function sendCommand(ByRef cmd As String) As String
 		If SerialPort1.IsOpen = False Then
-			openCommPort()
+			If openCommPort() = False Then Return ""
 		End If
 		
 		' Commands starting with neither "@" nor ":" first send ENQ (byte 5) and need byte 5

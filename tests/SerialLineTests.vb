@@ -68,6 +68,19 @@ Public Class SerialLineTests
 		dialog.openPort.PerformClick()
 	End Sub
 
+	' Closes the next message box, as its user would, once it shows.
+	Private Sub AnswerMessageBox()
+		Dim timer As New Windows.Forms.Timer() With {.Interval = 200}
+		AddHandler timer.Tick, Sub()
+			Dim shown = Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().FirstOrDefault(Function(form) form IsNot dialog)
+			If shown IsNot Nothing Then
+				timer.Dispose()
+				shown.Close()
+			End If
+		End Sub
+		timer.Start()
+	End Sub
+
 	' Job 1
 	<Fact>
 	Public Sub StartShowsTheDefaults()
@@ -80,6 +93,13 @@ Public Class SerialLineTests
 	' Job 2
 	<Fact>
 	Public Sub OpenPortOpensTheChosenPort()
+		dialog.timeOutBox.Text = "abc"
+		AnswerMessageBox()
+		OpenCOM2()
+		Assert.False(dialog.SerialPort1.IsOpen)
+		Assert.True(dialog.openPort.Enabled)
+
+		dialog.timeOutBox.Text = "500"
 		OpenCOM2()
 		Assert.True(dialog.SerialPort1.IsOpen)
 		Assert.Equal("COM2: Open at 38400" & vbCrLf, dialog.responseBox.Text)
@@ -134,6 +154,14 @@ Public Class SerialLineTests
 		dialog.commandString.Text = ""
 		PressEnter()
 		Assert.EndsWith("0123" & vbCrLf & "(Warning: No Response from PLC)" & vbCrLf, dialog.responseBox.Text)
+
+		' A port that can't open gets its message, then the warning.
+		dialog.closePort.PerformClick()
+		dialog.portChoice.SelectedIndex = 2
+		dialog.commandString.Text = "RP0100"
+		AnswerMessageBox()
+		PressEnter()
+		Assert.EndsWith("(Warning: No Response from PLC)" & vbCrLf & "(Warning: No Response from PLC)" & vbCrLf, dialog.responseBox.Text)
 	End Sub
 
 	Private Sub PressEnter()
