@@ -6,7 +6,7 @@ Friend Class serialComm
 	Inherits System.Windows.Forms.Form
 	
 	Private responseText As String
-	Private test2 As String
+	Private responseBuffer As String
 	
 	Private Declare Function GetTickCount Lib "kernel32" () As Integer
 	
@@ -221,7 +221,7 @@ getByteError:
     Public Sub getResponse()
         Dim responseByte As Byte
 
-        test2 = ""
+        responseBuffer = ""
         Do
             ' A ReadByte timeout, set from the timeout box when the port opens, lands in
             ' timeoutError, so a silent device yields an empty response.
@@ -230,23 +230,23 @@ getByteError:
             If (responseByte = 13) Then 'CR has come
                 ' Only for ":" replies, the CR is held back until the following byte is read; a LF
                 ' ends the reply.
-                If Mid(test2, 1, 1) = ":" Then 'ignore CR and wait for LF
+                If Mid(responseBuffer, 1, 1) = ":" Then 'ignore CR and wait for LF
                     responseByte = SerialPort1.ReadByte
                     If (responseByte = 10) Then 'LF has come
-                        responseText = test2
+                        responseText = responseBuffer
                         Exit Sub
                     End If
                 Else
-                    responseText = test2
+                    responseText = responseBuffer
                     Exit Sub
                 End If
             End If
-            test2 = test2 & Chr(responseByte)
+            responseBuffer = responseBuffer & Chr(responseByte)
         Loop
 
 timeoutError:
         responseText = ""
-        test2 = ""
+        responseBuffer = ""
     End Sub
 
     Private Sub portChoice_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles portChoice.TextChanged
