@@ -43,7 +43,7 @@ Friend Class serialComm
 				Beep()
 				appendlnResponse("(Warning: No Response from PLC)")
 			Else
-				appendlnResponse((responseString))
+				appendlnResponse(responseString)
 			End If
 		End If
 		eventArgs.KeyChar = Chr(KeyAscii)
@@ -204,11 +204,9 @@ ErrorHandler:
 		computeFCS = fcs
 	End Function
 	
-	Private Function getCtrlE() As String
-        Dim byteString As String
+	Private Function getCtrlE() As Boolean
         On Error GoTo getByteError
-        byteString = SerialPort1.ReadByte
-        If byteString = "5" Then
+        If SerialPort1.ReadByte = 5 Then
             Return True
         Else
             Return False
@@ -226,7 +224,7 @@ getByteError:
             ' A ReadByte timeout, set from the timeout box when the port opens, lands in
             ' timeoutError, so a silent device yields an empty response.
             On Error GoTo timeoutError
-            responseByte = (SerialPort1.ReadByte)
+            responseByte = SerialPort1.ReadByte
             If (responseByte = 13) Then 'CR has come
                 ' Only for ":" replies, the CR is held back until the following byte is read; a LF
                 ' ends the reply.
