@@ -161,9 +161,9 @@ openError:
 		' ":" frames end with CR LF and all others with CR alone; getResponse expects the same
 		' ending in the reply.
 		If Mid(cmd, 1, 1) = ":" Then 'FATEK style
-			SerialPort1.Write(cmd & Chr(13) & Chr(10))
+			SerialPort1.Write(cmd & vbCrLf)
 		Else 'Toyopuc style
-			SerialPort1.Write(cmd & Chr(13))
+			SerialPort1.Write(cmd & vbCr)
 		End If
 		
 		On Error GoTo ErrorHandler
